@@ -1,0 +1,4 @@
+Public Class EmailManager
+
+
+End Class

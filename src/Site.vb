@@ -1,0 +1,2 @@
+Public Class Site
+End Class
