@@ -47,8 +47,11 @@ Public MustInherit Class ProgramTest
         Raise(Main.lv1, "OnMouseUp", New MouseEventArgs(button, 1, r.X + 2, r.Y + 2, 0))
     End Sub
 
-    Protected Shared Sub Raise(ByVal control As Control, ByVal sMethod As String, ByVal args As EventArgs)
-        control.GetType().GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(control, New Object() {args})
+    ''' <summary>
+    ''' Raises an event of a control or dialog through its protected On... method.
+    ''' </summary>
+    Protected Shared Sub Raise(ByVal source As Object, ByVal sMethod As String, ByVal args As EventArgs)
+        source.GetType().GetMethod(sMethod, BindingFlags.NonPublic Or BindingFlags.Instance).Invoke(source, New Object() {args})
     End Sub
 
     ''' <summary>
@@ -69,6 +72,26 @@ Public MustInherit Class ProgramTest
                                End Sub
         timer.Start()
         Return titles
+    End Function
+
+    ''' <summary>
+    ''' Writes a file in a temporary folder and opens it with Browse's dialog, as picking it does.
+    ''' </summary>
+    Protected Sub OpenFile(ByVal sName As String, ByVal sText As String)
+        Dim sFile As String = Path.Combine(Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName, sName)
+        File.WriteAllText(sFile, sText)
+        Main.fileDiag.FileName = sFile
+        Raise(Main.fileDiag, "OnFileOk", New ComponentModel.CancelEventArgs())
+    End Sub
+
+    Protected Function ReadXconfig(ByVal sSerial As String) As Xml.XmlDocument
+        Dim doc As New Xml.XmlDocument
+        doc.Load(Path.Combine(Store, sSerial & ".xml"))
+        Return doc
+    End Function
+
+    Protected Shared Function Sample(ByVal sName As String) As String
+        Return File.ReadAllText(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, sName))
     End Function
 
     Public Sub Dispose() Implements IDisposable.Dispose
