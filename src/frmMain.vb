@@ -619,7 +619,7 @@ Public Class frmMain
         'open the file in the browser
         If My.Computer.FileSystem.FileExists(iniFile) Then
             ' Opens the HTML with the program associated with that extension.
-            System.Diagnostics.Process.Start(iniFile)
+            DesktopOpener.Start(iniFile)
         Else
             MsgBox("The Xconfig file was not found.", MsgBoxStyle.Critical, "TUT Xconfig Error")
             btnViewTreeConfig.Enabled = False
@@ -636,7 +636,7 @@ Public Class frmMain
         ConfigParse.XMLtransform(xconfigFileName, My.Application.Info.DirectoryPath & "\iconfigtemplate.xsl", iTempFile)
         'open the file in the browser
         If My.Computer.FileSystem.FileExists(iTempFile) Then
-            System.Diagnostics.Process.Start(iTempFile)
+            DesktopOpener.Start(iTempFile)
         Else
             MsgBox("The iconfig file was not found.", MsgBoxStyle.Critical, "TUT iconfig conversion Error")
             btnViewIconfig.Enabled = False

@@ -1,8 +1,8 @@
 Imports PELRITO
 
 ''' <summary>
-''' Reports, the User Guide and Open File Explorer, with the programs that the last two hand on to
-''' replaced by recorders of their arguments.
+''' Reports, the User Guide and Open File Explorer, with the programs they hand on to replaced by
+''' recorders of their arguments.
 ''' </summary>
 Public Class ViewTests
     Inherits ProgramTest
@@ -10,7 +10,7 @@ Public Class ViewTests
     Private ReadOnly Bin As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
     Public Sub New()
-        For Each sName As String In {"explorer.exe", "helpviewer"}
+        For Each sName As String In {"xdg-open", "explorer.exe", "helpviewer"}
             Dim sScript As String = Path.Combine(Bin, sName)
             File.WriteAllText(sScript, "#!/bin/sh" & vbLf & "echo ""$@"" > """ & sScript & ".args""" & vbLf)
             Process.Start("chmod", "+x """ & sScript & """").WaitForExit()
@@ -36,12 +36,10 @@ Public Class ViewTests
         OpenFile("saved.htm", Sample("iconfig"))
         button.Visible = True
         button.Enabled = True
-        Try
-            button.PerformClick()
-        Catch ex As ComponentModel.Win32Exception
-            ' Mono 6.8 on these machines never hands a document on to xdg-open (see README).
-        End Try
-        Return File.ReadAllText(Path.Combine(Path.GetTempPath(), "My 8960 Configs.html"))
+        button.PerformClick()
+        Dim sReport As String = Path.Combine(Path.GetTempPath(), "My 8960 Configs.html")
+        Assert.Equal(sReport, HandedTo("xdg-open"))
+        Return File.ReadAllText(sReport)
     End Function
 
     <Fact>

@@ -1,0 +1,9 @@
+' Stand-in for the Windows shell's opening of a document, which Process.Start(file) does on
+' Windows and which Mono 6.8 on Debian 12 never reaches (its fallback to xdg-open is dead code
+' there, so the call throws). Hands the file to the desktop's opener, xdg-open, with the path's
+' backslashes turned the way MONO_IOMAP turns them for the file system.
+Public Module DesktopOpener
+    Public Sub Start(ByVal sFile As String)
+        System.Diagnostics.Process.Start("xdg-open", """" & sFile.Replace("\", "/") & """")
+    End Sub
+End Module
