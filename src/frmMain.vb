@@ -1049,8 +1049,7 @@ Public Class frmMain
             Dim CSI As New ExpTreeLib.CShItem(xPath)
             ExpTree1.RootItem = CSI
         Else
-            ' ListView.Clear empties the column headers as well as the items.
-            lv1.Clear()
+            lv1.Items.Clear()
         End If
     End Sub
 

@@ -68,6 +68,17 @@ Public Class BrowseTests
     End Sub
 
     <Fact>
+    Public Sub CustomTabWithoutAFolderEmptiesTheListAndKeepsItsColumns()
+        Save("a.xml")
+        Dim form As frmMain = StartProgram()
+        form.TabControl1.SelectedIndex = 1
+        Assert.Empty(Listed())
+        form.TabControl1.SelectedIndex = 0
+        Assert.Equal(New String() {"a.xml"}, Listed())
+        Assert.Equal(4, form.lv1.Columns.Count)
+    End Sub
+
+    <Fact>
     Public Sub QuitSavesTheIpHistoryForTheNextStart()
         Dim form As frmMain = StartProgram()
         form.txtIP.Text = "instrument.example"
