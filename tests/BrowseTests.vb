@@ -21,6 +21,20 @@ Public Class BrowseTests
     End Sub
 
     <Fact>
+    Public Sub SelectingAFolderInTheTreeListsItAndRefreshReadsItAgain()
+        Save("a.xml")
+        Directory.CreateDirectory(Path.Combine(Store, "sub"))
+        File.WriteAllText(Path.Combine(Store, "sub", "b.xml"), "x")
+        Dim form As frmMain = StartProgram()
+        form.ExpTree1.SelectedNode = form.ExpTree1.Nodes(0).Nodes(0)
+        Assert.Equal(New String() {"b.xml"}, Listed())
+        Assert.EndsWith(" 0 Directories 1 Files", form.StatusStrip1.Items(0).Text)
+        File.WriteAllText(Path.Combine(Store, "sub", "c.xml"), "x")
+        form.btnRefresh.PerformClick()
+        Assert.Equal(New String() {"b.xml", "c.xml"}, Listed())
+    End Sub
+
+    <Fact>
     Public Sub ColumnClickSortsUpThenDown()
         Save("a.xml", 3000)
         Save("b.xml", 10)
