@@ -72,6 +72,15 @@ Public Class RulesTests
     End Sub
 
     <Fact>
+    Public Sub FtpClientReadsAFileUnderItsPathAndThrowsOnARefusal()
+        Dim ftp As New FtpClient("127.0.0.1", "/ide0/LICENSES/", "anonymous", "", 21)
+        ftp.Connect()
+        ftp.Login()
+        Assert.StartsWith("PERM E1987A 8960 A.05 permanent" & vbLf, ftp.GetFileAsString("LICENSES.TXT"))
+        Assert.Throws(Of IOException)(Function() ftp.GetFileAsString("MISSING.TXT"))
+    End Sub
+
+    <Fact>
     Public Sub ListViewComparerOrdersNumbersDatesAndTextBothWays()
         Dim cases As String()() = {New String() {"9", "10"}, New String() {"12/31/2026", "1/1/2027"}, New String() {"abc", "abd"}}
         For Each pair As String() In cases
