@@ -52,7 +52,7 @@ Public Class BrowseTests
     Public Sub DeleteAsksAndRemovesTheFileOnYes()
         Save("a.xml")
         Dim form As frmMain = StartProgram()
-        ClickItem(form.lv1.Items(0), MouseButtons.Left)
+        ClickItem(form.lv1.Items(0))
         Dim titles As List(Of String) = AnswerDialogs(DialogResult.No)
         form.btnDelete.PerformClick()
         Assert.Equal(New String() {"Delete Xconfig File Confirmation"}, titles)

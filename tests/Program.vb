@@ -39,12 +39,12 @@ Public MustInherit Class ProgramTest
     End Function
 
     ''' <summary>
-    ''' Selects a listed item and releases the mouse over it, as a click on it does.
+    ''' Selects a listed item and releases the left button over it, as a click on it does.
     ''' </summary>
-    Protected Sub ClickItem(ByVal item As ListViewItem, ByVal button As MouseButtons)
+    Protected Sub ClickItem(ByVal item As ListViewItem)
         item.Selected = True
         Dim r As Drawing.Rectangle = item.Bounds
-        Raise(Main.lv1, "OnMouseUp", New MouseEventArgs(button, 1, r.X + 2, r.Y + 2, 0))
+        Raise(Main.lv1, "OnMouseUp", New MouseEventArgs(MouseButtons.Left, 1, r.X + 2, r.Y + 2, 0))
     End Sub
 
     ''' <summary>
