@@ -70,17 +70,17 @@ Public Class CShItem
     End Function
 
     Public Function GetDirectories(ByVal refresh As Boolean) As ArrayList
-        Dim list As New ArrayList
-        For Each sDir As String In Directory.GetDirectories(_path)
-            list.Add(New CShItem(sDir))
-        Next
-        Return list
+        Return Items(Directory.GetDirectories(_path))
     End Function
 
     Public Function GetFiles() As ArrayList
+        Return Items(Directory.GetFiles(_path))
+    End Function
+
+    Private Shared Function Items(ByVal paths As String()) As ArrayList
         Dim list As New ArrayList
-        For Each sFile As String In Directory.GetFiles(_path)
-            list.Add(New CShItem(sFile))
+        For Each sPath As String In paths
+            list.Add(New CShItem(sPath))
         Next
         Return list
     End Function
