@@ -12,7 +12,7 @@ Public Class frmError
 
     Private Sub lnkHelp_LinkClicked(ByVal sender As Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles lnkHelp.LinkClicked
         ' Keep this file name matching HelpProvider1.HelpNamespace.
-        Help.ShowHelp(Me, "8960_Config_Reader_Help.chm", HelpNavigator.TopicId, "1")
+        DesktopOpener.ShowHelp(Me, "8960_Config_Reader_Help.chm", HelpNavigator.TopicId, "1")
         Me.Close()
     End Sub
 End Class

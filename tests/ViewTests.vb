@@ -1,8 +1,8 @@
 Imports PELRITO
 
 ''' <summary>
-''' Reports, the User Guide and Open File Explorer, with the programs they hand on to replaced by
-''' recorders of their arguments.
+''' Reports, the User Guide and Open File Explorer, with the desktop's opener and the help viewer
+''' replaced by recorders of their arguments, one a line, and stubs/ on PATH as the start command has it.
 ''' </summary>
 Public Class ViewTests
     Inherits ProgramTest
@@ -10,12 +10,13 @@ Public Class ViewTests
     Private ReadOnly Bin As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), Path.GetRandomFileName())).FullName
 
     Public Sub New()
-        For Each sName As String In {"xdg-open", "explorer.exe", "helpviewer"}
+        For Each sName As String In {"xdg-open", "helpviewer"}
             Dim sScript As String = Path.Combine(Bin, sName)
-            File.WriteAllText(sScript, "#!/bin/sh" & vbLf & "echo ""$@"" > """ & sScript & ".args""" & vbLf)
+            File.WriteAllText(sScript, "#!/bin/sh" & vbLf & "printf '%s\n' ""$@"" > """ & sScript & ".args""" & vbLf)
             Process.Start("chmod", "+x """ & sScript & """").WaitForExit()
         Next
-        Environment.SetEnvironmentVariable("PATH", Bin & ":" & Environment.GetEnvironmentVariable("PATH"))
+        Dim sStubs As String = Path.GetFullPath(Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "..", "..", "..", "..", "stubs"))
+        Environment.SetEnvironmentVariable("PATH", Bin & ":" & sStubs & ":" & Environment.GetEnvironmentVariable("PATH"))
         Environment.SetEnvironmentVariable("MONO_HELP_VIEWER", Path.Combine(Bin, "helpviewer"))
     End Sub
 
@@ -61,15 +62,20 @@ Public Class ViewTests
     End Sub
 
     <Fact>
-    Public Sub UserGuideIsInTheProgramsFolderAndOpensInTheHelpViewer()
+    Public Sub UserGuideOpensInTheHelpViewerFromTheMenuAndTheTroubleshootingLink()
         Assert.True(File.Exists(Path.Combine(PELRITO.My.MyProject.Application.Info.DirectoryPath, "8960_Config_Reader_Help.chm")))
         StartProgram().UserGuideToolStripMenuItem.PerformClick()
+        Assert.EndsWith("8960_Config_Reader_Help.chm", HandedTo("helpviewer"))
+        File.Delete(Path.Combine(Bin, "helpviewer.args"))
+        Dim dialog As frmError = PELRITO.My.MyProject.Forms.frmError
+        dialog.Show()
+        Raise(dialog.lnkHelp, "OnLinkClicked", New LinkLabelLinkClickedEventArgs(dialog.lnkHelp.Links(0)))
         Assert.EndsWith("8960_Config_Reader_Help.chm", HandedTo("helpviewer"))
     End Sub
 
     <Fact>
-    Public Sub OpenFileExplorerRunsExplorerOnTheSelectedFolder()
+    Public Sub OpenFileExplorerHandsTheWholeSelectedFolderToTheOpener()
         StartProgram().btnExplore.PerformClick()
-        Assert.Equal(Store, HandedTo("explorer.exe"))
+        Assert.Equal(Store, HandedTo("xdg-open"))
     End Sub
 End Class
