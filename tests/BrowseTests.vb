@@ -109,8 +109,10 @@ Public Class BrowseTests
         Dim form As frmMain = StartProgram()
         Dim titles As List(Of String) = AnswerDialogs(DialogResult.OK)
         form.AboutToolStripMenuItem1.PerformClick()
-        Assert.Equal(New String() {"About Agilent 8960 Config Reader"}, titles)
-        Assert.Equal("Version: " & sVersion, PELRITO.My.MyProject.Forms.frmAbout.lblVersion.Text)
+        Dim about As frmAbout = PELRITO.My.MyProject.Forms.frmAbout
+        Assert.Equal(New String() {about.Text}, titles)
+        Assert.Equal(form.Text, about.lblTitle.Text & " v" & sVersion)
+        Assert.Equal("Version: " & sVersion, about.lblVersion.Text)
         form.UpdatesToolStripMenuItem.PerformClick()
         Dim updates As frmUpdates = PELRITO.My.MyProject.Forms.frmUpdates
         Assert.True(updates.Visible)
