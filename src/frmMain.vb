@@ -12,7 +12,8 @@ Public Class frmMain
     ''' <summary>
     ''' Starts signalled. LoadLV1Images resets it before the icon thread starts and DoLoadLv sets it
     ''' when done. Each WaitOne on the UI thread therefore holds off clearing or re-rooting the list
-    ''' until the icons are assigned. Being Shared, it is one gate for every form instance.
+    ''' until the icon thread is done with its items. Being Shared, it is one gate for every form
+    ''' instance.
     ''' </summary>
     Private Shared Event1 As New System.Threading.ManualResetEvent(True)
     Private m_SortingColumn As ColumnHeader
@@ -879,22 +880,31 @@ Public Class frmMain
 
         Dim ImgThread As Threading.Thread
 
-        Dim ptrThreadStart As New Threading.ThreadStart(AddressOf DoLoadLv)
+        Dim ptrThreadStart As New Threading.ParameterizedThreadStart(AddressOf DoLoadLv)
 
         ImgThread = New Threading.Thread(ptrThreadStart)
         ImgThread.SetApartmentState(Threading.ApartmentState.STA)
         Event1.Reset()
-        ImgThread.Start()
+        ' The thread gets a copy of the list's items, taken here on the UI thread.
+        ImgThread.Start(New ArrayList(lv1.Items))
 
     End Sub
 
-    Private Sub DoLoadLv()
-        Dim oItem As ListViewItem
-
-        For Each oItem In lv1.Items
-            oItem.ImageIndex = ExpTreeLib.SystemImageListManager.GetIconIndex(oItem.Tag, False, False)
-        Next
-        Event1.Set()
+    ''' <summary>
+    ''' Looks up the icons on the icon thread and leaves setting them to the UI thread, which owns
+    ''' the list. Event1 is set even when a step throws.
+    ''' </summary>
+    Private Sub DoLoadLv(ByVal items As Object)
+        Try
+            For Each oItem As ListViewItem In items
+                Dim iIcon As Integer = ExpTreeLib.SystemImageListManager.GetIconIndex(oItem.Tag, False, False)
+                lv1.BeginInvoke(New MethodInvoker(Sub() oItem.ImageIndex = iIcon))
+            Next
+        Catch ex As InvalidOperationException
+            ' The list's window is gone, so its items need no icons.
+        Finally
+            Event1.Set()
+        End Try
     End Sub
 
     Private Sub ExitToolStripMenuItem_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ExitToolStripMenuItem.Click

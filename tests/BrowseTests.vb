@@ -25,6 +25,7 @@ Public Class BrowseTests
         Save("a.xml")
         Directory.CreateDirectory(Path.Combine(Store, "sub"))
         File.WriteAllText(Path.Combine(Store, "sub", "b.xml"), "x")
+        Control.CheckForIllegalCrossThreadCalls = True
         Dim form As frmMain = StartProgram()
         form.ExpTree1.SelectedNode = form.ExpTree1.Nodes(0).Nodes(0)
         Assert.Equal(New String() {"b.xml"}, Listed())
@@ -32,6 +33,12 @@ Public Class BrowseTests
         File.WriteAllText(Path.Combine(Store, "sub", "c.xml"), "x")
         form.btnRefresh.PerformClick()
         Assert.Equal(New String() {"b.xml", "c.xml"}, Listed())
+        ' The icon thread hands each file's icon to the UI thread's message loop.
+        For i As Integer = 1 To 10
+            Threading.Thread.Sleep(50)
+            System.Windows.Forms.Application.DoEvents()
+        Next
+        Assert.True(form.lv1.Items.Cast(Of ListViewItem)().All(Function(item) item.ImageIndex = 3))
     End Sub
 
     <Fact>
