@@ -338,6 +338,12 @@ Public Class ConfigParse
         EndLoc = tarev.IndexOf(vbLf, StartLoc)
         EndLoc = EndLoc + 1
         temp = Mid(tarev, StartLoc, EndLoc - StartLoc)
+        ' A header line that ends at its CR holds no entry; the entries start on the next line.
+        If Trim(temp) = vbCr Then
+            StartLoc = EndLoc
+            EndLoc = tarev.IndexOf(vbLf, StartLoc) + 1
+            temp = Mid(tarev, StartLoc, EndLoc - StartLoc)
+        End If
         While temp <> ""
             Dim TempSplit() As String
             TempSplit = temp.Split(","c)
@@ -431,7 +437,7 @@ Public Class ConfigParse
         objRegExp = New System.Text.RegularExpressions.Regex("(<( )*(/)( )*script( )*>)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         tempString = objRegExp.Replace(tempString, "</script>")
 
-        objRegExp = New System.Text.RegularExpressions.Regex("(<script>).*(</script>)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        objRegExp = New System.Text.RegularExpressions.Regex("(<script>).*?(</script>)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         tempString = objRegExp.Replace(tempString, "")
 
         objRegExp = New System.Text.RegularExpressions.Regex("<( )*style([^>])*>", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
@@ -440,7 +446,7 @@ Public Class ConfigParse
         objRegExp = New System.Text.RegularExpressions.Regex("(<( )*(/)( )*style( )*>)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         tempString = objRegExp.Replace(tempString, "</style>")
 
-        objRegExp = New System.Text.RegularExpressions.Regex("(<style>).*(</style>)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
+        objRegExp = New System.Text.RegularExpressions.Regex("(<style>).*?(</style>)", System.Text.RegularExpressions.RegexOptions.IgnoreCase)
         tempString = objRegExp.Replace(tempString, "")
 
         ' Layout tags become tabs and line breaks before the catch-all tag removal, or their

@@ -40,6 +40,8 @@ Public Class RulesTests
         Assert.True(one.Licensed)
         Assert.Equal("E2", two.ModelNumber)
         Assert.False(two.Licensed)
+        apps = ConfigParse.getSoftwareApplications("Test Applications On This Instrument:" & vbCrLf & "E1, One, A.01, Licensed" & vbCrLf & vbCrLf)
+        Assert.Equal("E1", CType(apps(0), PELRITO.Application).ModelNumber)
     End Sub
 
     <Fact>
@@ -47,6 +49,7 @@ Public Class RulesTests
         Dim sHtml As String = "<html><head><title>T</title></head><script type=""x"">s()</script><style>p{}</style>" & _
             "<body>A<br>B<td>C &lt;D&gt; &amp;E Serial Number: 1</body></html>"
         Assert.Equal("A" & vbCrLf & "B" & vbTab & "C <D> E " & vbCrLf & "Serial Number: 1", ConfigParse.StripHTML(sHtml))
+        Assert.Equal("AB", ConfigParse.StripHTML("<script>x()</script>A<script>y()</script>B"))
     End Sub
 
     <Fact>
