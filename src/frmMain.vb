@@ -46,7 +46,7 @@ Public Class frmMain
         If My.Settings.CustomFileStore = "" Then
             'don't need to do anything
         Else
-            If My.Computer.FileSystem.DirectoryExists(sName) Then
+            If My.Computer.FileSystem.DirectoryExists(My.Settings.CustomFileStore) Then
                 txtCustomPath.Text = My.Settings.CustomFileStore
             End If
         End If
@@ -1029,7 +1029,7 @@ Public Class frmMain
     Private Sub btnCustomFolder_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCustomFolder.Click
         With FolderBrowserDialog1
             .RootFolder = Environment.SpecialFolder.Desktop
-            .ShowDialog()
+            If .ShowDialog() <> DialogResult.OK Then Exit Sub
             txtCustomPath.Text = .SelectedPath
             'populate the custom tree with the re-directed new path
             My.Settings.CustomFileStore = .SelectedPath

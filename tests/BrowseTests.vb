@@ -76,6 +76,9 @@ Public Class BrowseTests
         Directory.CreateDirectory(sCustom)
         Dim form As frmMain = StartProgram()
         form.TabControl1.SelectedIndex = 1
+        AnswerDialogs(DialogResult.Cancel)
+        form.btnCustomFolder.PerformClick()
+        Assert.Equal("", PELRITO.My.MySettings.Default.CustomFileStore)
         form.FolderBrowserDialog1.SelectedPath = sCustom
         AnswerDialogs(DialogResult.OK)
         form.btnCustomFolder.PerformClick()
