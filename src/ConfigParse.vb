@@ -238,6 +238,8 @@ Public Class ConfigParse
             StartLoc = iconfig.IndexOf(moduleString, EndLoc)
             If StartLoc < EndLoc Then
                 temp = ""
+            Else
+                temp = moduleString
             End If
         End While
         Return arrOfrequestedinfo
@@ -533,15 +535,17 @@ Public Class ConfigParse
         ' Create a new XslCompiledTransform object
         Dim xlst As System.Xml.Xsl.XslCompiledTransform
         xlst = New System.Xml.Xsl.XslCompiledTransform()
-        ' Load the style sheet containing the transformation rules
-        xlst.Load(xslr)
-        ' Transform the Xml source file, writing the results to the XmlTextWriter
-        xlst.Transform(xmlr, xmlw)
-
-        ' Close the open files
-        xmlr.Close()
-        xmlw.Close()
-        xslr.Close()
+        Try
+            ' Load the style sheet containing the transformation rules
+            xlst.Load(xslr)
+            ' Transform the Xml source file, writing the results to the XmlTextWriter
+            xlst.Transform(xmlr, xmlw)
+        Finally
+            ' Close the open files
+            xmlr.Close()
+            xmlw.Close()
+            xslr.Close()
+        End Try
     End Sub
 
     ''' <summary>
@@ -555,6 +559,7 @@ Public Class ConfigParse
 
         Dim dstReader As New DataSet
         dstReader.ReadXmlSchema(sXmlFile)
+        sXmlFile.Close()
         'create dataset object to house all of the table data
         Dim oStringWriter As New StringWriter()
         dstReader.WriteXmlSchema(oStringWriter)

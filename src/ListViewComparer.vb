@@ -41,7 +41,7 @@ Class ListViewComparer
             ' before "10", whereas a text comparison would put "10" first.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
                 ' compare numeric
-                Return Val(string_x).CompareTo(Val(string_y))
+                Return CDbl(string_x).CompareTo(CDbl(string_y))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 ' compare dates
                 Return String.Compare(CDate(string_x).Ticks.ToString, CDate(string_y).Ticks.ToString)
@@ -56,7 +56,7 @@ Class ListViewComparer
             ' cell is neither numeric nor a date, so it falls through to the text comparison.
             If IsNumeric(string_x) And IsNumeric(string_y) Then
                 ' compare numeric
-                Return Val(string_y).CompareTo(Val(string_x))
+                Return CDbl(string_y).CompareTo(CDbl(string_x))
             ElseIf IsDate(string_x) And IsDate(string_y) Then
                 ' compare dates
                 Return String.Compare(CDate(string_y).Ticks.ToString, CDate(string_x).Ticks.ToString)

@@ -480,6 +480,7 @@ Public Class frmMain
         Else
             fileDiag.InitialDirectory = My.Settings.lastBrowse
         End If
+        fileDiag.Filter = "Config files (*.htm, *.html)|*.htm;*.html"
         fileDiag.ShowDialog()
     End Sub
 
@@ -520,6 +521,7 @@ Public Class frmMain
                             ' The first line must contain this marker or the file is rejected. It
                             ' also becomes the host name as written.
                             If line.IndexOf("8960 Series 10 E5515") < 0 Then
+                                x.Close()
                                 Throw New System.Exception("Invalid history file")
                             End If
                             y.HostName = line
