@@ -15,7 +15,7 @@ Public Class frmMain
     ''' until the icon thread is done with its items. Being Shared, it is one gate for every form
     ''' instance.
     ''' </summary>
-    Private Shared Event1 As New System.Threading.ManualResetEvent(True)
+    Private Shared IconsLoaded As New System.Threading.ManualResetEvent(True)
     Private m_SortingColumn As ColumnHeader
     Private BackList As ArrayList
 
@@ -506,40 +506,40 @@ Public Class frmMain
             ' A ".txt" name is read line by line as a history file; anything else is read whole as
             ' iconfig text.
             If LCase(fileDiag.FileName).EndsWith(".txt") Then
-                Dim y As New Instrument("")
-                Dim x As System.IO.StreamReader
-                x = My.Computer.FileSystem.OpenTextFileReader(fileDiag.FileName, System.Text.Encoding.Default)
+                Dim oInstrument As New Instrument("")
+                Dim sr As System.IO.StreamReader
+                sr = My.Computer.FileSystem.OpenTextFileReader(fileDiag.FileName, System.Text.Encoding.Default)
                 Dim line As String = ""
                 ' Int16 counter: a history file past 32767 lines overflows it, and the
                 ' OverflowException ends in the Catch below.
                 Dim lineno As Int16 = 0
                 sIconfig = ""
-                While x.EndOfStream = False
-                    line = x.ReadLine
+                While sr.EndOfStream = False
+                    line = sr.ReadLine
                     Select Case lineno
                         Case 0
                             ' The first line must contain this marker or the file is rejected. It
                             ' also becomes the host name as written.
                             If line.IndexOf("8960 Series 10 E5515") < 0 Then
-                                x.Close()
+                                sr.Close()
                                 Throw New System.Exception("Invalid history file")
                             End If
-                            y.HostName = line
+                            oInstrument.HostName = line
                         Case 1
-                            y.SerialNumber = line
+                            oInstrument.SerialNumber = line
                         Case 2
-                            y.Options = New ArrayList
-                            y.Options.AddRange(line.Split(","))
+                            oInstrument.Options = New ArrayList
+                            oInstrument.Options.AddRange(line.Split(","))
                         Case 3
-                            y.CurrentApp = line
-                            y.Modules = New ArrayList
-                            y.Roms = New ArrayList
+                            oInstrument.CurrentApp = line
+                            oInstrument.Modules = New ArrayList
+                            oInstrument.Roms = New ArrayList
                             ' History files carry no ROM data. This entry keeps the ROMS section
                             ' non-empty and follows the "id:value" shape that BuildXconfig splits
                             ' on.
-                            y.Roms.Add("No ROMs in history file:00.00")
-                            y.Licenses = New ArrayList
-                            y.Applications = New ArrayList
+                            oInstrument.Roms.Add("No ROMs in history file:00.00")
+                            oInstrument.Licenses = New ArrayList
+                            oInstrument.Applications = New ArrayList
                         Case Else
                             Dim arr As String() = line.Split(",")
                             If arr.Length = 2 Then
@@ -550,7 +550,7 @@ Public Class frmMain
                                 Dim xMod As New hwModule("", "E5515" & arr(1), arr(0), arr(0), "BOARD ID OK")
                                 xMod.Name = Replace(xMod.Name, "TDMA BASEBAND GENERATOR", "BASEBAND GENERATOR")
                                 xMod.Name = Replace(xMod.Name, "ROM BASEBAND GENERATOR", "BASEBAND GENERATOR")
-                                y.Modules.Add(xMod)
+                                oInstrument.Modules.Add(xMod)
                             Else
                                 'stop reading at the first line that is not a module entry
                                 Exit While
@@ -560,10 +560,10 @@ Public Class frmMain
                 End While
 
                 'finished reading history file
-                x.Close()
-                ' sIconfig is still empty here; y already holds everything read from the history
-                ' file.
-                sXconfig = BuildXconfig_from_HistoryConfig(y, sIconfig)
+                sr.Close()
+                ' sIconfig is still empty here; oInstrument already holds everything read from the
+                ' history file.
+                sXconfig = BuildXconfig_from_HistoryConfig(oInstrument, sIconfig)
             Else
                 sIconfig = My.Computer.FileSystem.ReadAllText(fileDiag.FileName, System.Text.Encoding.Default)
                 sXconfig = BuildXconfig_from_Iconfig(sIconfig)
@@ -613,16 +613,16 @@ Public Class frmMain
     Private Sub btnViewTreeConfig_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnViewTreeConfig.Click
         Dim SI As ExpTreeLib.CShItem = lv1.SelectedItems(0).Tag
         Dim xconfigFileName As String = SI.Path
-        Dim iniFile As String
+        Dim iTempFile As String
         ' The temp name comes from the folder selected in the tree, not from the report, so every
         ' report viewed from one folder overwrites the same HTML file.
-        iniFile = My.Computer.FileSystem.SpecialDirectories.Temp & "\" & ExpTree1.SelectedItem.GetFileName() & ".html"
+        iTempFile = My.Computer.FileSystem.SpecialDirectories.Temp & "\" & ExpTree1.SelectedItem.GetFileName() & ".html"
 
-        ConfigParse.XMLtransform(xconfigFileName, My.Application.Info.DirectoryPath & "\xconfigtemplate.xsl", iniFile)
+        ConfigParse.XMLtransform(xconfigFileName, My.Application.Info.DirectoryPath & "\xconfigtemplate.xsl", iTempFile)
         'open the file in the browser
-        If My.Computer.FileSystem.FileExists(iniFile) Then
+        If My.Computer.FileSystem.FileExists(iTempFile) Then
             ' Opens the HTML with the program associated with that extension.
-            DesktopOpener.Start(iniFile)
+            DesktopOpener.Start(iTempFile)
         Else
             MsgBox("The Xconfig file was not found.", MsgBoxStyle.Critical, "TUT Xconfig Error")
             btnViewTreeConfig.Enabled = False
@@ -698,14 +698,14 @@ Public Class frmMain
 
         ' Waits for a running icon thread before the list is cleared and rebuilt below, since that
         ' thread walks lv1.Items.
-        Event1.WaitOne()
+        IconsLoaded.WaitOne()
         If itemCount > 0 Then
             ' sort the arraylists
             DirList.Sort()
             FileList.Sort()
 
             ' display the item count
-            StatusStrip1.Items.Item(0).Text = (pathName & "                 " & DirList.Count & _
+            statLabel.Text = (pathName & "                 " & DirList.Count & _
                 " Directories " & FileList.Count & " Files")
 
             ' create a combined list for easy adding to the listview
@@ -781,7 +781,7 @@ Public Class frmMain
             ' directory is empty or deleted
 
             lv1.Items.Clear()
-            StatusStrip1.Items.Item(0).Text = (pathName & " Has No Items")
+            statLabel.Text = (pathName & " Has No Items")
         End If
     End Sub
 
@@ -812,10 +812,10 @@ Public Class frmMain
             ' for the icon thread first.
             If curCSI.IsFolder Then
                 If e.Button = Windows.Forms.MouseButtons.Right Then
-                    Event1.WaitOne()
+                    IconsLoaded.WaitOne()
                     ExpTree1.RootItem = curCSI
                 ElseIf e.Button = Windows.Forms.MouseButtons.Left Then
-                    Event1.WaitOne()
+                    IconsLoaded.WaitOne()
                     ExpTree1.ExpandANode(curCSI)
                 End If
             Else
@@ -886,7 +886,7 @@ Public Class frmMain
 
         ImgThread = New Threading.Thread(ptrThreadStart)
         ImgThread.SetApartmentState(Threading.ApartmentState.STA)
-        Event1.Reset()
+        IconsLoaded.Reset()
         ' The thread gets a copy of the list's items, taken here on the UI thread.
         ImgThread.Start(New ArrayList(lv1.Items))
 
@@ -894,7 +894,7 @@ Public Class frmMain
 
     ''' <summary>
     ''' Looks up the icons on the icon thread and leaves setting them to the UI thread, which owns
-    ''' the list. Event1 is set even when a step throws.
+    ''' the list. IconsLoaded is set even when a step throws.
     ''' </summary>
     Private Sub DoLoadLv(ByVal items As Object)
         Try
@@ -905,7 +905,7 @@ Public Class frmMain
         Catch ex As InvalidOperationException
             ' The list's window is gone, so its items need no icons.
         Finally
-            Event1.Set()
+            IconsLoaded.Set()
         End Try
     End Sub
 
