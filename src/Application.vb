@@ -37,9 +37,6 @@ Public Class Application
 
         ' This is a plain string comparison, so "A10 1" sorts before "A9 1".
         valuetocompare = ModelNumberWithRev.CompareTo(myapp.ModelNumberWithRev)
-        If valuetocompare = 0 Then
-            valuetocompare = ModelNumberWithRev.CompareTo(myapp.ModelNumberWithRev)
-        End If
         Return valuetocompare
     End Function
 

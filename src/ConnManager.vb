@@ -28,9 +28,7 @@ Public Class ConnManager
     ''' </summary>
     Private Shared Function LANconnectInstrument(ByRef Inst As Instrument) As Boolean
 
-        Dim temp As String
         With frmMain.txtNotes
-            temp = .Text
             Dim req As HttpWebRequest
             Dim resp As HttpWebResponse
             Dim sUrl As String

@@ -27,7 +27,7 @@ Public Class Instrument
         _IP = sIP
     End Sub
 
-    Property [IP]() As String
+    Property IP() As String
         Get
             Return _IP
         End Get

@@ -30,15 +30,15 @@ Public Class LicenseFile
             Throw New Exception("Object is not LicenseFile")
         End If
 
-        Dim client2 As LicenseFile
-        client2 = CType(obj, LicenseFile)
+        Dim otherLicense As LicenseFile
+        otherLicense = CType(obj, LicenseFile)
 
         Dim ret As Integer
         ' Use Strings method to compare the _modelnumber.
-        ret = ModelNumber.CompareTo(client2.ModelNumber)
+        ret = ModelNumber.CompareTo(otherLicense.ModelNumber)
         ' If _modelnumbers are the same, compare the revision.
         If ret = 0 Then
-            ret = String.Compare(Revision, client2.Revision)
+            ret = String.Compare(Revision, otherLicense.Revision)
         End If
         Return ret
     End Function
